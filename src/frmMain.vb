@@ -543,7 +543,7 @@ Public Class frmMain
     ''' Applies the box state to every file. In the Indeterminate state Checked reads True, so that
     ''' state enables all files.
     ''' </summary>
-    Private Sub CheckBoxCheckAll_ChangedCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxCheckAll.CheckedChanged
+    Private Sub CheckBoxCheckAll_ChangedCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxCheckAll.CheckStateChanged
         If bLockEvent_CheckBoxCheckAll_ChangedCheck Then
             Return
         End If
