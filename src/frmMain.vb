@@ -231,6 +231,7 @@ Public Class frmMain
             .SubItems.Add(objFileInfo.Length.ToString("#,0"))
         End With
         ListViewFiles.Items.Add(objItem)
+        CheckBoxCheckAll_Refresh()
     End Sub
 
     ''' <summary>

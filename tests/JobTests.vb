@@ -43,6 +43,7 @@ Public Class JobTests
                         Dim frm As frmMain = s.ShowMain()
                         Session.DropFiles(frm.ListViewFiles, strA, strB)
                         Assert.Equal({"True 1 " & strA & " 40", "True 2 " & strB & " 65"}, Session.Rows(frm))
+                        Assert.Equal(CheckState.Checked, frm.CheckBoxCheckAll.CheckState)
                         Assert.Equal("- *", frm.Text)
                     End Sub)
     End Sub
