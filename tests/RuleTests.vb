@@ -39,8 +39,7 @@ Public Class RuleTests
                         frm.save4clFile(strProject, False)
                     End Sub)
         Session.Run(Sub(s)
-                        Dim frm As frmMain = s.ShowMain()
-                        frm.loadProject(strProject)
+                        Dim frm As frmMain = s.ShowMain(strProject)
                         Assert.Equal({"False 1 " & strA & " 7", "True 2 " & strB & " 7"}, Session.Rows(frm))
                         Assert.Equal(New structSettings With {.strWorkPath = strFolder, .strProgramLanguage = "Ada", .objShowResult = enumSettingShowResult.openFolder}, frm.getSettings())
                         Assert.Equal(strProject, frm.Text)
@@ -62,19 +61,17 @@ Public Class RuleTests
 
     <Fact>
     Public Sub AsksToSaveOnlyWhenTheProjectDiffersFromItsFile()
+        Session.NewProject(strProject, Session.Settings(strFolder, "C", enumSettingShowResult.doNothing), Session.Entry(strA, True))
         Session.Run(Sub(s)
-                        Dim frm As frmMain = s.ShowMain()
-                        Session.DropFiles(frm.ListViewFiles, strA)
-                        s.Answer(Session.PickFiles(frm.SaveFileDialogProject, strProject), "OK")
-                        frm.名前を付けてプロジェクトを保存AToolStripMenuItem.PerformClick()
+                        Dim frm As frmMain = s.ShowMain(strProject)
                         frm.新規プロジェクトNToolStripMenuItem.PerformClick()
-                        Assert.Equal({"保存しました。"}, s.Messages)
+                        Assert.Empty(s.Messages)
                         frm.loadProject(strProject)
                         frm.setShowResult(enumSettingShowResult.useBrowser)
                         Assert.Equal(strProject, frm.Text)
                         s.Answer("Cancel")
                         frm.新規プロジェクトNToolStripMenuItem.PerformClick()
-                        Assert.Equal({"保存しました。", "プロジェクトを保存しますか？"}, s.Messages)
+                        Assert.Equal({"プロジェクトを保存しますか？"}, s.Messages)
                         Assert.Single(Session.Rows(frm))
                     End Sub)
     End Sub
@@ -136,8 +133,7 @@ Public Class RuleTests
         Session.NewProject(strProject, New structSettings With {.strCCCCPath = strProgram, .strWorkPath = strFolder},
                            Session.Entry(strA, True), Session.Entry(strB, True))
         Session.Run(Sub(s)
-                        Dim frm As frmMain = s.ShowMain()
-                        frm.loadProject(strProject)
+                        Dim frm As frmMain = s.ShowMain(strProject)
                         For Each strLanguage As String In {"自動判定", "c", "c++", "ada", "java"}
                             frm.setProgramLanguage(strLanguage)
                             s.Messages.Clear()

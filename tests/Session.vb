@@ -51,12 +51,14 @@ Public NotInheritable Class Session
     ''' <summary>
     ''' Shows the program's main form, its My.Forms default instance, as the program does. The test host's
     ''' own arguments stand on its command line, so the form first says that no such project file exists.
+    ''' Then it opens the project file, if one is given, as the program opens one.
     ''' </summary>
-    Public Function ShowMain() As frmMain
+    Public Function ShowMain(Optional ByVal p_strProject As String = "") As frmMain
         Dim objMain As frmMain = CCCCLauncher.My.MyProject.Forms.frmMain
         If Environment.GetCommandLineArgs().Length > 1 Then Answer("OK")
         objMain.Show()
         Messages.Clear()
+        objMain.loadProject(p_strProject)
         Return objMain
     End Function
 
@@ -95,6 +97,11 @@ Public NotInheritable Class Session
     Public Shared Function Rows(ByVal p_objMain As frmMain) As String()
         Return p_objMain.ListViewFiles.Items.Cast(Of ListViewItem)().Select(
             Function(r) String.Join(" ", r.Checked, r.Text, r.SubItems(1).Text, r.SubItems(3).Text)).ToArray()
+    End Function
+
+    ''' <summary>The source page of the report that CCCC wrote in this work folder.</summary>
+    Public Shared Function ReportSource(ByVal p_strFolder As String) As String
+        Return IO.File.ReadAllText(IO.Path.Combine(p_strFolder, ".cccc", "cccc_src.html"))
     End Function
 
     ''' <summary>A new empty folder under the temporary folder.</summary>

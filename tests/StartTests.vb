@@ -74,7 +74,7 @@ Public Class StartTests
                 Click("OK")
                 Assert.Equal(Session.Settings(strFolder, "C", enumSettingShowResult.doNothing), ExitProgram(p))
             End Sub)
-        Dim strSource As String = IO.File.ReadAllText(IO.Path.Combine(strFolder, ".cccc", "cccc_src.html"))
+        Dim strSource As String = Session.ReportSource(strFolder)
         Assert.Contains("add", strSource)
         Assert.DoesNotContain("sub", strSource)
     End Sub
