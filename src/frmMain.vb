@@ -425,7 +425,7 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Sets the tri-state box from the rows while the lock keeps CheckedChanged from rewriting
+    ''' Sets the tri-state box from the rows while the lock keeps CheckStateChanged from rewriting
     ''' every file. With no rows both flags stay True: the box is set Checked and then Unchecked, so
     ''' an empty list shows Unchecked.
     ''' </summary>
