@@ -231,7 +231,6 @@ Public Class frmMain
             .SubItems.Add(objFileInfo.Length.ToString("#,0"))
         End With
         ListViewFiles.Items.Add(objItem)
-        CheckBoxCheckAll_Refresh()
     End Sub
 
     ''' <summary>
@@ -257,6 +256,7 @@ Public Class frmMain
             End If
         Next strFilePath
         setNeedToSave(True)
+        CheckBoxCheckAll_Refresh()
     End Sub
 
     Public Sub ListViewFiles_Refresh()
@@ -504,6 +504,7 @@ Public Class frmMain
                     End If
                 End If
             Next
+            CheckBoxCheckAll_Refresh()
         End If
 
     End Sub

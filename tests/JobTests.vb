@@ -33,6 +33,7 @@ Public Class JobTests
                         frm.ButtonAddFile.PerformClick()
                         Assert.Equal("Cファイル|*.c|すべてのファイル|*.*", frm.OpenFileDialog1.Filter)
                         Assert.Equal({"True 1 " & strA & " 40", "True 2 " & strB & " 65"}, Session.Rows(frm))
+                        Assert.Equal(CheckState.Checked, frm.CheckBoxCheckAll.CheckState)
                         Assert.Equal("- *", frm.Text)
                     End Sub)
     End Sub
