@@ -844,17 +844,22 @@ Public Class frmMain
         End If
 
         str4clFilePath = p_strFilePath
-        ' The project's settings replace the current ones as stored; they do not pass through
-        ' setCCCCPath and the other setters, so their paths and fallbacks are not applied.
-        objSettings = struct4clFile.objSettings
+        ' The project's settings replace the current ones through the setters, so paths missing on
+        ' this machine fall back as the settings file's do.
+        setCCCCPath(struct4clFile.objSettings.strCCCCPath)
+        setWorkPath(struct4clFile.objSettings.strWorkPath)
+        setProgramLanguage(struct4clFile.objSettings.strProgramLanguage)
+        setShowResult(struct4clFile.objSettings.objShowResult)
 
         Dim objFileContainer As CCCCLauncher.clsFile.structContainer
         Dim objFile As CCCCLauncher.clsFile
         For Each objFileContainer In struct4clFile.objFileContainers
             objFile = New CCCCLauncher.clsFile(objFileContainer.strFilePath, objFileContainer.bOutput)
-            ' Files are appended, so callers clear objFiles first through Destruct. Entries are
-            ' not checked for existence here.
-            objFiles.Add(objFile)
+            ' Files are appended, so callers clear objFiles first through Destruct. A file that no
+            ' longer exists has no file info and is left out, as a drop leaves it out.
+            If objFile.getFileInfo() IsNot Nothing Then
+                objFiles.Add(objFile)
+            End If
         Next objFileContainer
 
         ListViewFiles_Refresh()

@@ -31,6 +31,7 @@ Public Class RuleTests
     Public Sub SavedProjectOpensWithItsSettingsPathsAndFlags()
         Session.Run(Sub(s)
                         Dim frm As frmMain = s.ShowMain()
+                        frm.setCCCCPath("/usr/bin/cccc")
                         frm.setWorkPath(strFolder)
                         frm.setProgramLanguage("ada")
                         frm.setShowResult(enumSettingShowResult.openFolder)
@@ -41,8 +42,27 @@ Public Class RuleTests
         Session.Run(Sub(s)
                         Dim frm As frmMain = s.ShowMain(strProject)
                         Assert.Equal({"False 1 " & strA & " 7", "True 2 " & strB & " 7"}, Session.Rows(frm))
-                        Assert.Equal(New structSettings With {.strWorkPath = strFolder, .strProgramLanguage = "Ada", .objShowResult = enumSettingShowResult.openFolder}, frm.getSettings())
+                        Assert.Equal(Session.Settings(strFolder, "Ada", enumSettingShowResult.openFolder), frm.getSettings())
                         Assert.Equal(strProject, frm.Text)
+                    End Sub)
+    End Sub
+
+    ''' <summary>A project made on another machine names a source file, a CCCC program and a work folder that are not here.</summary>
+    <Fact>
+    Public Sub ProjectLeavesOutWhatIsMissingHere()
+        Dim strGone As String = IO.Path.Combine(strFolder, "gone")
+        Session.NewProject(strProject, New structSettings With {.strCCCCPath = strGone, .strWorkPath = strGone, .strProgramLanguage = "c"},
+                           Session.Entry(strA, True), Session.Entry(strGone, True))
+        Session.Run(Sub(s)
+                        Dim frm As frmMain = s.ShowMain()
+                        s.Answer("OK", "OK", "OK")
+                        frm.loadProject(strProject)
+                        Assert.Equal({"True 1 " & strA & " 7"}, Session.Rows(frm))
+                        Assert.Equal(New structSettings With {.strCCCCPath = "", .strWorkPath = IO.Path.GetTempPath(), .strProgramLanguage = "C"}, frm.getSettings())
+                        frm.ButtonExecuteCCCC.PerformClick()
+                        Assert.Equal({"cccc.exeが見付かりません。設定画面でCCCCのパスを指定して下さい。",
+                                      "設定ファイルが存在しないか、または前回設定された出力先フォルダーが存在しませんので、デフォルトパスの" & IO.Path.GetTempPath() & "に自動設定しました。",
+                                      "cccc.exeが見付かりません。設定画面でCCCCのパスを指定して下さい。"}, s.Messages)
                     End Sub)
     End Sub
 
