@@ -313,12 +313,12 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' A selection change sets the lock, so check changes that arrive before the next click are not
-    ''' written to objFiles. The click then copies objFiles back onto the rows and releases the
-    ''' lock.
+    ''' A selection change made with a mouse button down sets the lock, so check changes that arrive
+    ''' before that click are not written to objFiles. The click then copies objFiles back onto the
+    ''' rows and releases the lock. Keyboard and menu selections set no lock, as no click follows.
     ''' </summary>
     Private Sub ListViewFiles_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListViewFiles.SelectedIndexChanged
-        bLockEvent_ListViewFiles_ItemChecked = True
+        bLockEvent_ListViewFiles_ItemChecked = (Control.MouseButtons <> MouseButtons.None)
     End Sub
 
     Private Sub ListViewFiles_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListViewFiles.Click

@@ -69,6 +69,7 @@ Public Class JobTests
         NewProject(enumSettingShowResult.doNothing)
         Session.Run(Sub(s)
                         Dim frm As frmMain = s.ShowMain(strProject)
+                        frm.ListViewFiles.Items(1).Selected = True
                         frm.ListViewFiles.Items(0).Checked = False
                         Dim strCopy As String = IO.Path.Combine(strFolder, "copy.4cl")
                         frm.save4clFile(strCopy, True)
