@@ -70,7 +70,7 @@ Public Class frmSetting
         End If
         frmMain.setWorkPath(objSettings.strWorkPath)
 
-        objSettings.strProgramLanguage = ComboBoxSelectProgramLanguage.SelectedItem.ToString
+        objSettings.strProgramLanguage = CStr(ComboBoxSelectProgramLanguage.SelectedItem)
         If objSettings.strProgramLanguage <> objOldSettings.strProgramLanguage Then
             NeedToSave = True
         End If
