@@ -56,10 +56,11 @@ Public Class frmMain
 
         ' Element 0 is the executable path, so index 1 is the first real argument, treated as a
         ' project file path. In that case the settings file is not read, and settings come only
-        ' from the project.
+        ' from the project; a project that does not open leaves them to the settings file.
         Dim p_astrArgument() As String = System.Environment.GetCommandLineArgs()
         If p_astrArgument.Count > 1 Then
             loadProject(p_astrArgument(1))
+            If str4clFilePath = "" Then loadSettings()
         Else
             objSettings = Nothing
             loadSettings()
@@ -78,7 +79,7 @@ Public Class frmMain
         ' objSettings is a structure, so GetType works even right after it was set to Nothing.
         Dim objSerializer As New XmlSerializer(objSettings.GetType())
         Dim strSettingFilePath As String = getSettingFilePath()
-        Dim objSR As XmlTextReader
+        Dim objSR As XmlTextReader = Nothing
         Try
             objSR = New XmlTextReader(strSettingFilePath)
             If objSerializer.CanDeserialize(objSR) Then
@@ -91,7 +92,9 @@ Public Class frmMain
         Catch ex As Exception
             ' On a missing or unreadable file the structure keeps its empty fields. The setters
             ' below then fall back to default paths, the 自動判定 language, and doNothing, the enum's
-            ' zero value.
+            ' zero value. A reader left open by a failed Deserialize is closed, so saveSettings can
+            ' write the file.
+            If objSR IsNot Nothing Then objSR.Close()
             bResult = False
         End Try
         objSerializer = Nothing
@@ -804,7 +807,7 @@ Public Class frmMain
         struct4clFile.objFileContainers = New List(Of clsFile.structContainer)
 
         objSerializer = New XmlSerializer(struct4clFile.GetType)
-        Dim objSR As XmlTextReader 'ReaderXmlに設定ファイルを読み込む
+        Dim objSR As XmlTextReader = Nothing 'ReaderXmlに設定ファイルを読み込む
         Try
             objSR = New XmlTextReader(p_strFilePath)
             If objSerializer.CanDeserialize(objSR) Then
@@ -814,6 +817,7 @@ Public Class frmMain
             End If
             objSR.Close()
         Catch ex As Exception
+            If objSR IsNot Nothing Then objSR.Close()
             struct4clFile = Nothing
         End Try
         objSerializer = Nothing

@@ -126,17 +126,15 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub RunRefusesWithoutProgramFolderOrCheckedFile()
+    Public Sub RunRefusesWithoutProgramOrCheckedFile()
         Session.Run(Sub(s)
                         Dim frm As frmMain = s.ShowMain()
-                        s.Answer("OK", "OK", "OK")
+                        s.Answer("OK", "OK")
+                        frm.setWorkPath(strFolder)
                         frm.ButtonExecuteCCCC.PerformClick()
                         frm.setCCCCPath("/usr/bin/cccc")
                         frm.ButtonExecuteCCCC.PerformClick()
-                        frm.setWorkPath(strFolder)
-                        frm.ButtonExecuteCCCC.PerformClick()
                         Assert.Equal({"cccc.exeが見付かりません。設定画面でCCCCのパスを指定して下さい。",
-                                      "出力先のフォルダーが設定できませんでした。設定画面で出力先を指定して下さい。",
                                       "対象ファイルが1つもありません。"}, s.Messages)
                     End Sub)
         Assert.False(IO.Directory.Exists(IO.Path.Combine(strFolder, ".cccc")))

@@ -50,13 +50,15 @@ Public NotInheritable Class Session
 
     ''' <summary>
     ''' Shows the program's main form, its My.Forms default instance, as the program does. The test host's
-    ''' own arguments stand on its command line, so the form first says that no such project file exists.
+    ''' own arguments stand on its command line, so the form first says that no such project file exists,
+    ''' then reads the test host's settings file, which is missing, and tells how each setting fell back.
     ''' Then it opens the project file, if one is given, as the program opens one.
     ''' </summary>
     Public Function ShowMain(Optional ByVal p_strProject As String = "") As frmMain
         Dim objMain As frmMain = CCCCLauncher.My.MyProject.Forms.frmMain
-        If Environment.GetCommandLineArgs().Length > 1 Then Answer("OK")
+        Answer("OK", "OK", "OK")
         objMain.Show()
+        objAnswers.Clear()
         Messages.Clear()
         objMain.loadProject(p_strProject)
         Return objMain
