@@ -57,9 +57,9 @@ Public Class frmMain
         ' Element 0 is the executable path, so index 1 is the first real argument, treated as a
         ' project file path. In that case the settings file is not read, and settings come only
         ' from the project; a project that does not open leaves them to the settings file.
-        Dim p_astrArgument() As String = System.Environment.GetCommandLineArgs()
-        If p_astrArgument.Count > 1 Then
-            loadProject(p_astrArgument(1))
+        Dim astrArgument() As String = System.Environment.GetCommandLineArgs()
+        If astrArgument.Count > 1 Then
+            loadProject(astrArgument(1))
             If str4clFilePath = "" Then loadSettings()
         Else
             objSettings = Nothing
@@ -365,7 +365,7 @@ Public Class frmMain
         Dim strResult As String = ""
 
         Dim objFile As clsFile
-        For Each objFile In objFiles
+        For Each objFile In p_objFiles
             If objFile.getOutputEnable() = True Then
                 strResult = strResult & """" & objFile.getFileInfo().FullName & """ "
             End If
@@ -374,7 +374,7 @@ Public Class frmMain
     End Function
 
     Private Sub ButtonExecuteCCCC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExecuteCCCC.Click
-        Dim objProcessStartInfo As Process
+        Dim objProcess As Process
         Dim strFileList As String
         Dim strExecuteArgument As String
 
@@ -410,20 +410,20 @@ Public Class frmMain
                 strExecuteArgument = ""
         End Select
 
-        objProcessStartInfo = New Process
-        objProcessStartInfo.StartInfo.FileName = objSettings.strCCCCPath
+        objProcess = New Process
+        objProcess.StartInfo.FileName = objSettings.strCCCCPath
         ' For example, C++ with one file gives --lang=c++ "C:\src\a.cpp". In the automatic case
         ' the string starts with a space.
-        objProcessStartInfo.StartInfo.Arguments = strExecuteArgument & " " & strFileList
+        objProcess.StartInfo.Arguments = strExecuteArgument & " " & strFileList
         ' CCCC_Exited looks for the .cccc folder under this same directory.
-        objProcessStartInfo.StartInfo.WorkingDirectory = objSettings.strWorkPath
+        objProcess.StartInfo.WorkingDirectory = objSettings.strWorkPath
         ' Raises Exited on the form's thread, so the handler can show message boxes and forms.
-        objProcessStartInfo.SynchronizingObject = Me
-        AddHandler objProcessStartInfo.Exited, AddressOf CCCC_Exited
+        objProcess.SynchronizingObject = Me
+        AddHandler objProcess.Exited, AddressOf CCCC_Exited
         ' Exited is raised only while EnableRaisingEvents is True. Start returns at once, and the
         ' result is handled in CCCC_Exited.
-        objProcessStartInfo.EnableRaisingEvents = True
-        objProcessStartInfo.Start()
+        objProcess.EnableRaisingEvents = True
+        objProcess.Start()
 
     End Sub
 
@@ -514,8 +514,8 @@ Public Class frmMain
 
     Private Sub ButtonRemoveFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRemoveFile.Click
         Dim objResult As DialogResult = DialogResult.No
-        Dim objSelectedItems As ListViewItem
-        Dim objTargetIndex As Integer
+        Dim objSelectedItem As ListViewItem
+        Dim intTargetIndex As Integer
         Dim intSelectionCount As Integer
         Dim intIndex As Integer
 
@@ -531,11 +531,11 @@ Public Class frmMain
             ' until the loop ends. Removing from the highest index down therefore keeps the lower
             ' indices still to be used pointing at the same entries in objFiles.
             For intIndex = intSelectionCount - 1 To 0 Step -1
-                objSelectedItems = ListViewFiles.SelectedItems(intIndex)
-                objTargetIndex = ListViewFiles.Items.IndexOf(objSelectedItems)
+                objSelectedItem = ListViewFiles.SelectedItems(intIndex)
+                intTargetIndex = ListViewFiles.Items.IndexOf(objSelectedItem)
                 'NOTE:推奨していないが認識できないのでしかたない。
-                If objFiles.Item(objTargetIndex) IsNot Nothing Then
-                    objFiles.Remove(objFiles.Item(objTargetIndex))
+                If objFiles.Item(intTargetIndex) IsNot Nothing Then
+                    objFiles.Remove(objFiles.Item(intTargetIndex))
                     setNeedToSave(True)
                 End If
             Next
@@ -924,8 +924,7 @@ Public Class frmMain
         End If
         objDialogResult = SaveFileDialogProject.ShowDialog()
         If objDialogResult = DialogResult.OK Then
-            Dim p_strFilePath As String = SaveFileDialogProject.FileName
-            save4clFile(p_strFilePath, False)
+            save4clFile(SaveFileDialogProject.FileName, False)
             setNeedToSave(False)
             If p_bSirent = False Then
                 MsgBox("保存しました。")
