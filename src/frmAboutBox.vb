@@ -12,7 +12,7 @@ Partial Public NotInheritable Class frmAboutBox
         ' 実行中のアプリケーションのアセンブリ情報に合わせてすべてのテキスト ボックスを設定します。
         Me.TextBoxProductName.Text = My.Application.Info.ProductName
         ' Version prints all four parts, for example 1.0.0.0.
-        Me.TextBoxVersion.Text = String.Format("{0}", My.Application.Info.Version.ToString)
+        Me.TextBoxVersion.Text = My.Application.Info.Version.ToString
         Me.TextBoxCopyright.Text = My.Application.Info.Copyright
         Me.TextBoxCompanyName.Text = My.Application.Info.CompanyName
         Me.TextBoxDescription.Text = My.Application.Info.Description

@@ -1,4 +1,3 @@
-Imports System.Windows.Forms.TextBox
 Imports System.Xml
 Imports System.Xml.Serialization
 
@@ -73,8 +72,7 @@ Public Class frmMain
     Private Sub loadSettings()
         Dim bResult As Boolean
 
-        Dim objSettingFileSettings As structSettings = Nothing
-        objSettingFileSettings = New structSettings
+        Dim objSettingFileSettings As New structSettings
 
         ' objSettings is a structure, so GetType works even right after it was set to Nothing.
         Dim objSerializer As New XmlSerializer(objSettings.GetType())
@@ -345,7 +343,7 @@ Public Class frmMain
                     System.Diagnostics.Process.Start(strWorkPath)
                 Case enumSettingShowResult.useBrowser
                     System.Diagnostics.Process.Start(strWorkPath & "\\" & FRM_MAIN_DEFAULT_CCCC_RESULTFILENAME)
-                Case CCCCLauncher.frmMain.enumSettingShowResult.showDialog
+                Case enumSettingShowResult.showDialog
                     ' This URI hardcodes the same folder and file names as the constants used
                     ' above, so both must change together.
                     frmResultBrowser.setURI(New Uri("file://" & objSettings.strWorkPath & "/.cccc/cccc.html"))
@@ -496,7 +494,7 @@ Public Class frmMain
 
         objResult = OpenFileDialog1.ShowDialog()
         If objResult = DialogResult.OK Then
-            astrSelectedFile = CType(OpenFileDialog1.FileNames, String())
+            astrSelectedFile = OpenFileDialog1.FileNames
             For Each strFilePath In astrSelectedFile
                 If System.IO.File.Exists(strFilePath) = True Then
                     objFile = New CCCCLauncher.clsFile(strFilePath, True)

@@ -16,7 +16,7 @@ Public Class frmResultBrowser
     Public Sub setURI(ByVal p_objURI As Uri)
         objURI = p_objURI
     End Sub
-    Public Function getURI() As Object
+    Public Function getURI() As Uri
         Return objURI
     End Function
 
