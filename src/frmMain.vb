@@ -336,17 +336,16 @@ Public Class frmMain
         MsgBox("CCCCの呼び出し完了")
 
         Dim strWorkPath As String
-        strWorkPath = objSettings.strWorkPath & "\\" & FRM_MAIN_DEFAULT_CCCC_WORKFOLDERNAME
+        strWorkPath = objSettings.strWorkPath & "\" & FRM_MAIN_DEFAULT_CCCC_WORKFOLDERNAME
         If System.IO.Directory.Exists(strWorkPath) Then
             Select Case objSettings.objShowResult
                 Case enumSettingShowResult.openFolder
                     System.Diagnostics.Process.Start(strWorkPath)
                 Case enumSettingShowResult.useBrowser
-                    System.Diagnostics.Process.Start(strWorkPath & "\\" & FRM_MAIN_DEFAULT_CCCC_RESULTFILENAME)
+                    System.Diagnostics.Process.Start(strWorkPath & "\" & FRM_MAIN_DEFAULT_CCCC_RESULTFILENAME)
                 Case enumSettingShowResult.showDialog
-                    ' This URI hardcodes the same folder and file names as the constants used
-                    ' above, so both must change together.
-                    frmResultBrowser.setURI(New Uri("file://" & objSettings.strWorkPath & "/.cccc/cccc.html"))
+                    frmResultBrowser.setURI(New Uri("file://" & objSettings.strWorkPath & "/" & _
+                                                    FRM_MAIN_DEFAULT_CCCC_WORKFOLDERNAME & "/" & FRM_MAIN_DEFAULT_CCCC_RESULTFILENAME))
                     frmResultBrowser.Show()
             End Select
         Else
