@@ -26,7 +26,7 @@ Public Class frmSetting
         End Select
     End Sub
 
-    'เลือก Path ของ CCCC
+    'Select CCCC Path
     Private Sub ButtonSelectCCCCPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSelectCCCCPath.Click
         ' An empty path is skipped because GetDirectoryName throws ArgumentException on an empty
         ' string.
@@ -43,7 +43,7 @@ Public Class frmSetting
         End If
     End Sub
 
-    'เลือก Path ของ ผลลัพธ์
+    'Select Work Path
     Private Sub ButtonSelectWorkPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSelectWorkPath.Click
         If objSettings.strWorkPath <> "" Then
             FolderBrowserDialogWorkPath.SelectedPath = objSettings.strWorkPath
